@@ -27,7 +27,7 @@ Public Class COMSettingsForm
             lstBaudRate.SelectedIndex = 0
         End If
         'Set the Parity
-        If MainForm.Parity = "ODD" Then
+        If MainForm.Parity = Parity.Even Then
             lstParity.SelectedIndex = 1
         Else
             lstParity.SelectedIndex = 0
