@@ -1,7 +1,7 @@
 Partial Public Class PurgerSettings
     Inherits System.Windows.Forms.Form
 
-    Private Sub PurgerSettings_Load(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PurgerSettings_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Timer2Complete = True
         MainForm.TimerComplete = True
 
@@ -10,7 +10,7 @@ Partial Public Class PurgerSettings
         CurrentTimeReadTimer.Start()
     End Sub
 
-    Private Sub Form_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+    Private Sub Form_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
         'stop background read of the purge time
         CurrentTimeReadTimer.Stop()
         CurrentTimeReadTimer.Enabled = False
@@ -68,26 +68,26 @@ Partial Public Class PurgerSettings
             MainForm.Language = CByte(MainForm.ReadVariable(82))
             ' Values outside 1 to 6 leave the current language selection unchanged.
             If MainForm.Language = 1 Then
-                rbEnglishLang.Select()
+                rbEnglishLang.Checked = True
             ElseIf MainForm.Language = 2 Then
-                rbFrench.Select()
+                rbFrench.Checked = True
             ElseIf MainForm.Language = 3 Then
-                rbSpanish.Select()
+                rbSpanish.Checked = True
             ElseIf MainForm.Language = 4 Then
-                rbPortuguese.Select()
+                rbPortuguese.Checked = True
             ElseIf MainForm.Language = 5 Then
-                rbGerman.Select()
+                rbGerman.Checked = True
             ElseIf MainForm.Language = 6 Then
-                rbChinese.Select()
+                rbChinese.Checked = True
             End If
 
 
             TimeFormat = CByte(MainForm.ReadVariable(65))
             ' 1 means AM/PM; any other value selects 24-hour time.
             If TimeFormat = 1 Then
-                rbAMPM.Select()
+                rbAMPM.Checked = True
             Else
-                rbMilitary.Select()
+                rbMilitary.Checked = True
             End If
             pbProcessing.Value = 3
 
@@ -95,38 +95,38 @@ Partial Public Class PurgerSettings
             DateFormat = CByte(MainForm.ReadVariable(66))
             ' 1 to 3 pick the named formats; any other value falls back to MM/DD/YY.
             If DateFormat = 1 Then
-                rbMONDDYY.Select()
+                rbMONDDYY.Checked = True
             ElseIf DateFormat = 2 Then
-                rbDDMONYY.Select()
+                rbDDMONYY.Checked = True
             ElseIf DateFormat = 3 Then
-                rbDDMMYY.Select()
+                rbDDMMYY.Checked = True
             Else
-                rbMMDDYY.Select()
+                rbMMDDYY.Checked = True
             End If
             pbProcessing.Value = 6
 
 
             Baud = CByte(MainForm.ReadVariable(69))
             If Baud = 1 Then
-                rb9600.Select()
+                rb9600.Checked = True
             Else
-                rb19200.Select()
+                rb19200.Checked = True
             End If
             pbProcessing.Value = 9
 
             Parity = CByte(MainForm.ReadVariable(70))
             If Parity = 1 Then
-                rbOdd.Select()
+                rbOdd.Checked = True
             Else
-                rbEven.Select()
+                rbEven.Checked = True
             End If
             pbProcessing.Value = 12
 
             TempScale = CByte(MainForm.ReadVariable(71))
             If TempScale = 1 Then
-                rbMetric.Select()
+                rbMetric.Checked = True
             Else
-                rbEnglish.Select()
+                rbEnglish.Checked = True
             End If
             pbProcessing.Value = 15
 
@@ -201,17 +201,17 @@ Partial Public Class PurgerSettings
             ' 1 is auto and 2 is manual; any other value is treated as time based. Only time-based
             ' mode lets the start and stop pickers be edited.
             If PurgeType = 1 Then
-                rbAutoMode.Select()
+                rbAutoMode.Checked = True
                 'Disable time pickers
                 dtpStartTimePicker.Enabled = False
                 dtpStopTimePicker.Enabled = False
             ElseIf PurgeType = 2 Then
-                rbManualMode.Select()
+                rbManualMode.Checked = True
                 'Disable time pickers
                 dtpStartTimePicker.Enabled = False
                 dtpStopTimePicker.Enabled = False
             Else
-                rbTimeBasedMode.Select()
+                rbTimeBasedMode.Checked = True
                 'Enable time pickers
                 dtpStartTimePicker.Enabled = True
                 dtpStopTimePicker.Enabled = True

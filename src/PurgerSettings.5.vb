@@ -143,10 +143,11 @@ Partial Public Class PurgerSettings
     End Sub
 
     ''' <summary>
-    ''' Timer2Complete keeps a new clock read from starting until the last one has reached its end.
+    ''' Timer2Complete keeps a new clock read from starting until the last one has reached its end,
+    ''' and no read starts while the form is disabled for another exchange.
     ''' </summary>
     Private Sub CurrentTimeReadTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CurrentTimeReadTimer.Tick
-        If Timer2Complete = True Then
+        If Timer2Complete = True And Me.Enabled = True Then
             ' The flag is cleared before the read so that a tick during the read skips.
             Timer2Complete = False
             GetTimeFromUnit()

@@ -38,10 +38,10 @@ Partial Public Class PurgerSettings
     Public PressMax As Integer
     Public PRessMin As Integer
     ''' <summary>
-    ''' This is Nothing until assigned, and its length is not fixed here. The form declares twenty
-    ''' purge point combo boxes, and each duration must still fit in a byte (0 to 255).
+    ''' One place for each of the form's twenty purge point combo boxes, and each duration must
+    ''' still fit in a byte (0 to 255).
     ''' </summary>
-    Public PurgeTime As Byte()
+    Public PurgeTime(19) As Byte
     Public StrMonth As String
     Public StartMins As Byte
     Public StartHours As Byte
