@@ -183,6 +183,7 @@ Public Class HistoryForm
             ' restores MainForm in Form_FormClosing.
             Me.Enabled = True
         Else
+            Me.Enabled = True  'a disabled form is not closed
             Me.Close()
         End If
     End Sub

@@ -233,6 +233,7 @@ Partial Public Class PurgerSettings
         Else
             ' Close runs Form_FormClosing, which restores the main form. Execution then returns
             ' here, so the buttons below are still re-enabled on the failure path.
+            Me.Enabled = True  'a disabled form is not closed
             Me.Close()
         End If
 

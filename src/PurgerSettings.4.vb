@@ -216,6 +216,7 @@ Partial Public Class PurgerSettings
             GetTimeFromUnit()
             pbProcessing.Value = 90
         Else
+            Me.Enabled = True  'a disabled form is not closed
             Me.Close()
         End If
 
@@ -247,6 +248,7 @@ Partial Public Class PurgerSettings
         If MainForm.RS485_Error = 0 Then
             GetCurrentValues()
         Else
+            Me.Enabled = True  'a disabled form is not closed
             Me.Close()
         End If
         CurrentTimeReadTimer.Start()
@@ -507,6 +509,7 @@ Partial Public Class PurgerSettings
             My.Computer.Registry.CurrentUser.SetValue("Software\CYTENIA\PurgeRefresh", MainForm.RefreshRate)
             GetCurrentValues()
         Else
+            Me.Enabled = True  'a disabled form is not closed
             Me.Close()
         End If
         CurrentTimeReadTimer.Start()

@@ -52,6 +52,7 @@ Partial Public Class PurgerSettings
             GetTimeFromUnit()
             pbProcessing.Value = 90
         Else
+            Me.Enabled = True  'a disabled form is not closed
             Me.Close()
         End If
 
