@@ -5,6 +5,8 @@
 Friend Module Harness
     Private ReadOnly Work As New Concurrent.BlockingCollection(Of Action)()
     Private Worker As Thread
+    Private ReadOnly Boxes As New List(Of String())
+    Private Reply As DialogResult = DialogResult.Cancel
     Friend ReadOnly Root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", ".."))
 
     ''' <summary>
@@ -16,6 +18,10 @@ Friend Module Harness
         End Get
     End Property
 
+    ''' <summary>
+    ''' Runs the test's body on the UI thread. A message box that the body did not ask for with
+    ''' Answer is cancelled and fails the test.
+    ''' </summary>
     Sub Run(ByVal Body As Action)
         SyncLock Work
             If Worker Is Nothing Then
@@ -32,11 +38,17 @@ Friend Module Harness
         Dim Failure As Exception = Nothing
         Dim Done As New ManualResetEventSlim()
         Work.Add(Sub()
+                     Dim Catcher As New System.Windows.Forms.Timer With {.Interval = 100}
+                     AddHandler Catcher.Tick, AddressOf AnswerBoxes
+                     Catcher.Start()
+                     Boxes.Clear()
                      Try
                          Body()
+                         If Boxes.Count > 0 Then Failure = New Exception("unexpected message box: " + String.Join(" / ", Boxes(0)))
                      Catch ex As Exception
                          Failure = ex
                      End Try
+                     Catcher.Dispose()
                      Done.Set()
                  End Sub)
         Done.Wait()
@@ -88,29 +100,33 @@ Friend Module Harness
 
     ''' <summary>
     ''' Does the action and answers the message box that it shows with the button given. Hands back
-    ''' the box's caption, text and buttons, or Nothing when none showed. Mono's message box is its
-    ''' MessageBoxForm, which keeps the text in msgbox_text.
+    ''' the box's caption, text and buttons, or Nothing when none showed.
     ''' </summary>
     Function Answer(ByVal Button As DialogResult, ByVal Action As Action) As String()
-        Dim Seen() As String = Nothing
-        Dim Watch As New System.Windows.Forms.Timer With {.Interval = 100}
-        AddHandler Watch.Tick, Sub()
-                                   For Each Open As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                       If Open.GetType().Name = "MessageBoxForm" And Seen Is Nothing Then
-                                           Dim Text As Object = Open.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Open)
-                                           Seen = {Open.Text, CStr(Text), String.Join(" ", Open.Controls.OfType(Of Button)().Select(Function(B) B.Text))}
-                                           Open.DialogResult = Button
-                                       End If
-                                   Next
-                               End Sub
-        Watch.Start()
+        Boxes.Clear()
+        Reply = Button
         Try
             Action()
         Finally
-            Watch.Dispose()
+            Reply = DialogResult.Cancel
         End Try
+        Dim Seen() As String = Boxes.FirstOrDefault()
+        Boxes.Clear()
         Return Seen
     End Function
+
+    ''' <summary>
+    ''' Mono's message box is its MessageBoxForm, which keeps the text in msgbox_text.
+    ''' </summary>
+    Private Sub AnswerBoxes(ByVal Sender As Object, ByVal E As EventArgs)
+        For Each Open As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            If Open.GetType().Name = "MessageBoxForm" And Open.DialogResult = DialogResult.None Then
+                Dim Text As Object = Open.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Open)
+                Boxes.Add({Open.Text, CStr(Text), String.Join(" ", Open.Controls.OfType(Of Button)().Select(Function(B) B.Text))})
+                Open.DialogResult = Reply
+            End If
+        Next
+    End Sub
 
     ''' <summary>
     ''' Opens COM Port Settings from the main window, picks the stand-in's port there, applies it
