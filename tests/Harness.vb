@@ -56,17 +56,10 @@ Friend Module Harness
     End Sub
 
     ''' <summary>
-    ''' Starts the program afresh: the windows of an earlier test are closed and dropped, the five
-    ''' saved settings are the ones given (name, value pairs), and the main window is shown.
+    ''' Starts the program afresh with the five saved settings given (name, value pairs) and no
+    ''' others.
     ''' </summary>
     Function StartProgram(ParamArray Saved() As Object) As RS485_V300_Purger_Interface.MainForm
-        For Each Open As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-            If Open IsNot Forms.MainForm Then Open.Close()
-        Next
-        Forms.COMSettingsForm = Nothing
-        Forms.PurgerSettings = Nothing
-        Forms.HistoryForm = Nothing
-        Forms.MainForm = Nothing
         Using Key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser
             For Each Name As String In {"PurgeLanguage", "PurgeBaudRate", "PurgeParity", "PurgeCOM", "PurgeRefresh"}
                 Key.DeleteValue("Software\CYTENIA\" + Name, False)
@@ -75,6 +68,21 @@ Friend Module Harness
                 Key.SetValue("Software\CYTENIA\" + Saved(Index), Saved(Index + 1))
             Next
         End Using
+        Return Restart()
+    End Function
+
+    ''' <summary>
+    ''' Starts the program again: the windows of the run before are closed and dropped, and the
+    ''' main window is shown.
+    ''' </summary>
+    Function Restart() As RS485_V300_Purger_Interface.MainForm
+        For Each Open As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            If Open IsNot Forms.MainForm Then Open.Close()
+        Next
+        Forms.COMSettingsForm = Nothing
+        Forms.PurgerSettings = Nothing
+        Forms.HistoryForm = Nothing
+        Forms.MainForm = Nothing
         Forms.MainForm.Show()
         Pump(200)
         Return Forms.MainForm
