@@ -179,6 +179,9 @@ Public Class HistoryForm
             ElseIf rbWeelyTotals.Checked = True Then
                 ReadHistoryTotals()
             End If
+            ' Shown again once filled: under Mono the table grows to its rows only when shown.
+            tblHistoryData.Visible = False
+            tblHistoryData.Visible = True
             ' Re-enabled only on the success path. The failure path closes the form, which
             ' restores MainForm in Form_FormClosing.
             Me.Enabled = True
