@@ -89,13 +89,6 @@ Friend Module Harness
     End Function
 
     ''' <summary>
-    ''' The saved setting, as the next start reads it.
-    ''' </summary>
-    Function Saved(ByVal Name As String) As Object
-        Return Microsoft.Win32.Registry.CurrentUser.GetValue("Software\CYTENIA\" + Name)
-    End Function
-
-    ''' <summary>
     ''' Lets the forms' messages and timers run for a while.
     ''' </summary>
     Sub Pump(ByVal Milliseconds As Integer)
