@@ -179,9 +179,11 @@ Public Class HistoryForm
             ElseIf rbWeelyTotals.Checked = True Then
                 ReadHistoryTotals()
             End If
-            ' Shown again once filled: under Mono the table grows to its rows only when shown.
+            ' Shown again once filled: under Mono the table grows to its rows only when shown. A
+            ' read cancelled at the communication-loss prompt leaves RS485_Error set, and its rows
+            ' are not shown.
             tblHistoryData.Visible = False
-            tblHistoryData.Visible = True
+            If MainForm.RS485_Error = 0 Then tblHistoryData.Visible = True
             ' Re-enabled only on the success path. The failure path closes the form, which
             ' restores MainForm in Form_FormClosing.
             Me.Enabled = True

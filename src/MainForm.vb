@@ -63,7 +63,9 @@ Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Each window opened from here enables the main window again when it closes.
+    ''' Each window opened from here enables the main window again when it closes. The windows that
+    ''' read the unit as they open start with no failures counted, as each exchange a user starts
+    ''' does, so a Cancel at an earlier communication-loss prompt does not skip their reads.
     ''' </summary>
     Private Sub btnCOMPortSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCOMPortSettings.Click
         Me.Enabled = False
@@ -72,6 +74,7 @@ Public Class MainForm
 
     Private Sub btnPurgerSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPurgerSettings.Click
         Me.Enabled = False
+        CommRetry = 0
         PurgerSettings.Show()
         ' GetCurrentValues enables the window again once every value is read.
         PurgerSettings.Enabled = False
@@ -81,6 +84,7 @@ Public Class MainForm
 
     Private Sub btnHistory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHistory.Click
         Me.Enabled = False
+        CommRetry = 0
         HistoryForm.Show()
     End Sub
 

@@ -85,6 +85,11 @@ Public Class HistoryTests
                     OpenHistory()
                     Dim Box() As String = Answer(DialogResult.Cancel, Sub() ReadView(Forms.HistoryForm.rbCurrentWeek, 3))
                     Assert.Equal({"Communication Failure", Forms.MainForm.TXT_COMMLOSS, "Retry Cancel"}, Box)
+                    ' The cancelled read shows no rows, and the window opened again reads the unit.
+                    Assert.False(Forms.HistoryForm.tblHistoryData.Visible)
+                    Forms.HistoryForm.btnClose.PerformClick()
+                    Forms.MainForm.btnHistory.PerformClick()
+                    Assert.Equal(4, Forms.HistoryForm.nudPointSelect.Maximum)
                 End Sub)
         End Using
     End Sub
