@@ -5,7 +5,7 @@ Public Class HistoryForm
     ''' Filled by GetRS485Data from each reply and read right after each ReadHistory call. The
     ''' reading code also reuses them to hold total rows. NumPoints comes from variable 67 at load.
     ''' </summary>
-    Public HistoryVents As Integer, HistoryHours As Byte, HistoryMins As Byte, HistorySecs As Byte, NumPoints As Byte
+    Public HistoryVents As Integer, HistoryHours As Integer, HistoryMins As Byte, HistorySecs As Byte, NumPoints As Byte
     ''' <summary>
     ''' Localized texts, set once in HistoryForm_Load from MainForm.Language.
     ''' </summary>
@@ -95,8 +95,7 @@ Public Class HistoryForm
                         TempHistoryHours = TempHistoryHours + HistoryHours
                     Else
                         ' The totals are copied into the shared History fields so the row code
-                        ' below serves both day and total rows. The total hours must fit in a
-                        ' Byte.
+                        ' below serves both day and total rows.
                         HistoryHours = TempHistoryHours
                         HistoryMins = TempHistoryMins
                         HistorySecs = TempHistorySecs

@@ -55,12 +55,14 @@ Public Class HistoryTests
 
     <Fact>
     Public Sub AWeekAgoShowsARowForEachPointAndTheTotal()
-        Using New Unit()
+        Using New Unit("H 3 1 0 10 99 0 0", "H 3 2 0 10 99 0 0", "H 3 3 0 10 99 30 0")
             Run(Sub()
                     OpenHistory()
                     Assert.Equal({"01|020|05:30:30|03.74", "02|012|02:45:45|01.87", "03|007|01:00:15|00.68",
                         "04|000|00:00:00|00.00", "TOTAL|039|09:16:30|06.30"}, ReadView(Forms.HistoryForm.rbOneWeekAgo, 2))
                     Assert.Equal("HISTORY FOR ONE WEEK AGO", Forms.HistoryForm.lblHeading1.Text)
+                    ' The points' hours together pass a byte's 255.
+                    Assert.Equal("TOTAL|030|297:30:00|202.30", ReadView(Forms.HistoryForm.rbThreeWeeksAgo, 2).Last())
                 End Sub)
         End Using
     End Sub
