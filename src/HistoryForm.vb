@@ -53,8 +53,11 @@ Public Class HistoryForm
                 lblHeadingB.Text = TXT_VENTS
                 lblHeadingC.Text = TXT_TIME
                 If MainForm.TempScale = 1 Then lblHeadingD.Text = TXT_LOSS + " (kg)" Else lblHeadingD.Text = TXT_LOSS + " (lb)"
-                ' Removes the labels built by the previous read. The heading labels are added back
+                ' Disposes the labels built by the previous read. The heading labels are added back
                 ' so they keep rows 0-2.
+                For Index As Integer = tblHistoryData.Controls.Count - 1 To 0 Step -1
+                    If Not tblHistoryData.Controls(Index).Name.StartsWith("lblHeading") Then tblHistoryData.Controls(Index).Dispose()
+                Next
                 tblHistoryData.Controls.Clear()
                 tblHistoryData.Controls.Add(lblHeading1, 0, 0)
                 tblHistoryData.Controls.Add(lblHeading2, 0, 1)
@@ -226,6 +229,9 @@ Public Class HistoryForm
         lblHeadingB.Text = TXT_VENTS
         lblHeadingC.Text = TXT_TIME
         If MainForm.TempScale = 1 Then lblHeadingD.Text = TXT_LOSS + " (kg)" Else lblHeadingD.Text = TXT_LOSS + " (lb)"
+        For Index As Integer = tblHistoryData.Controls.Count - 1 To 0 Step -1
+            If Not tblHistoryData.Controls(Index).Name.StartsWith("lblHeading") Then tblHistoryData.Controls(Index).Dispose()
+        Next
         tblHistoryData.Controls.Clear()
         tblHistoryData.Controls.Add(lblHeading1, 0, 0)
         tblHistoryData.Controls.Add(lblHeadingA, 0, 1)
@@ -312,6 +318,9 @@ Public Class HistoryForm
         lblHeadingB.Text = TXT_VENTS
         lblHeadingC.Text = TXT_TIME
         If MainForm.TempScale = 1 Then lblHeadingD.Text = TXT_LOSS + " (kg)" Else lblHeadingD.Text = TXT_LOSS + " (lb)"
+        For Index As Integer = tblHistoryData.Controls.Count - 1 To 0 Step -1
+            If Not tblHistoryData.Controls(Index).Name.StartsWith("lblHeading") Then tblHistoryData.Controls(Index).Dispose()
+        Next
         tblHistoryData.Controls.Clear()
         tblHistoryData.Controls.Add(lblHeading1, 0, 0)
         tblHistoryData.Controls.Add(lblHeadingA, 0, 1)
