@@ -179,8 +179,8 @@ Public Class COMSettingsForm
 
     ''' <summary>
     ''' The test opens the shared MainForm port directly and saves nothing to MainForm settings;
-    ''' only Apply does that. There is no Try block, so an exception from Close, Open or
-    ''' ReadVariable leaves btnTest disabled.
+    ''' only Apply does that. A port that cannot be opened fails the test as a unit that does not
+    ''' answer does.
     ''' </summary>
     Private Sub btnTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTest.Click
         'Do not let then click again
@@ -211,7 +211,11 @@ Public Class COMSettingsForm
             MainForm.mySerialPort.Handshake = Handshake.None
             MainForm.mySerialPort.WriteBufferSize = 64
             'Opens the serial port
-            MainForm.mySerialPort.Open()
+            Try
+                MainForm.mySerialPort.Open()
+            Catch ex As Exception
+                ' A busy or removed port stays closed, so the read below fails.
+            End Try
             ' Preset to an error so the test passes only if ReadVariable(66) clears RS485_Error to
             ' 0.
             MainForm.RS485_Error = 1             'Set an error

@@ -101,7 +101,12 @@ Public Class MainForm
         mySerialPort.DataBits = 8
         mySerialPort.Handshake = System.IO.Ports.Handshake.None
         mySerialPort.WriteBufferSize = 64
-        mySerialPort.Open()
+        Try
+            mySerialPort.Open()
+        Catch ex As Exception
+            ' A busy or removed port: Connect stays enabled and no poll starts.
+            Return
+        End Try
         CommRetry = 0
         btnConnect.Enabled = False
 

@@ -50,6 +50,14 @@ Public Class SerialLinkTests
                 Assert.Equal({"Communication Failure", Forms.MainForm.TXT_COMMLOSS, "Retry Cancel"}, Box)
                 Assert.Equal("No Communication", Forms.COMSettingsForm.txtTestResults.Text)
                 Assert.False(Forms.MainForm.btnCOMPortSettings.Enabled)
+                ' A port found before and since removed does not open, and fails the test the same way.
+                Forms.COMSettingsForm.lstComPort.Items.Add("/dev/ttyUSB9")
+                Forms.COMSettingsForm.lstComPort.SelectedItem = "/dev/ttyUSB9"
+                Forms.COMSettingsForm.txtTestResults.Text = ""
+                Box = Answer(DialogResult.Cancel, Sub() Forms.COMSettingsForm.btnTest.PerformClick())
+                Assert.Equal(Forms.MainForm.TXT_COMMLOSS, Box(1))
+                Assert.Equal("No Communication", Forms.COMSettingsForm.txtTestResults.Text)
+                Assert.True(Forms.COMSettingsForm.btnTest.Enabled)
             End Sub)
     End Sub
 
@@ -82,6 +90,11 @@ Public Class SerialLinkTests
                 Assert.False(Main.btnConnect.Enabled)
                 Assert.True(Main.Timer1.Enabled)
                 Assert.Equal(10000, Main.Timer1.Interval)
+                ' A saved port that is not there now does not open: Connect stays, and no poll starts.
+                Main = StartProgram("PurgeCOM", "/dev/ttyUSB9")
+                Main.btnConnect.PerformClick()
+                Assert.True(Main.btnConnect.Enabled)
+                Assert.False(Main.Timer1.Enabled)
             End Sub)
     End Sub
 
