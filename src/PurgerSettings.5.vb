@@ -120,13 +120,12 @@ Partial Public Class PurgerSettings
             DoM = MainForm.ReadVariable(86)
             Month = MainForm.ReadVariable(87)
             Year = MainForm.ReadVariable(88)
-            ' A year of 0 or a minute of 60 or more is taken as a clock not set or a bad read, and
-            ' the display is left as it was.
-            If Year > 0 And Minutes < 60 Then
+            ' A year of 0, a minute of 60 or more, or an hour, month or day outside the calendar
+            ' is taken as a clock not set or a bad read, and the display is left as it was.
+            If Year > 0 And Minutes < 60 And Hours < 24 And Month >= 1 And Month <= 12 _
+                AndAlso DoM >= 1 AndAlso DoM <= DateTime.DaysInMonth(Year + 2000, Month) Then
 
-                ' The unit keeps a two-digit year, so 24 is shown as 2024. Month, day and hour
-                ' must already be in range, since the DateTime constructor throws for values
-                ' outside them.
+                ' The unit keeps a two-digit year, so 24 is shown as 2024.
                 dtpCurrentDate.Value = New DateTime(Year + 2000, Month, DoM, Hours, Minutes, 0)
                 dtpCurrentDate.Update()
                 DetermineAMPM()

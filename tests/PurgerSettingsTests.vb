@@ -44,6 +44,14 @@ Public Class PurgerSettingsTests
                     Assert.Equal(New DateTime(2026, 12, 15, 14, 26, 0), Settings.dtpCurrentDate.Value)
                     Assert.Equal("TUE", Settings.lblDoW.Text)
                     Assert.NotEqual(Drawing.Color.Red, Settings.lblDoW.BackColor)
+                    ' A clock with month 0 is a bad read: the display stays, and the reads go on.
+                    Forms.MainForm.WriteVariable(87, 2, 0)
+                    Forms.MainForm.WriteVariable(83, 2, 27)
+                    Pump(5600)
+                    Assert.Equal(New DateTime(2026, 12, 15, 14, 26, 0), Settings.dtpCurrentDate.Value)
+                    Forms.MainForm.WriteVariable(87, 2, 12)
+                    Pump(5600)
+                    Assert.Equal(New DateTime(2026, 12, 15, 14, 27, 0), Settings.dtpCurrentDate.Value)
                 End Sub)
         End Using
     End Sub
