@@ -228,7 +228,7 @@ Partial Public Class PurgerSettings
         pbProcessing.Visible = False
         lblProcessing.Visible = False
         Me.Enabled = True
-        CurrentTimeReadTimer.Start()
+        If Me.Visible Then CurrentTimeReadTimer.Start()
     End Sub
 
     Private Sub btnReload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReload.Click
@@ -251,7 +251,7 @@ Partial Public Class PurgerSettings
             Me.Enabled = True  'a disabled form is not closed
             Me.Close()
         End If
-        CurrentTimeReadTimer.Start()
+        If Me.Visible Then CurrentTimeReadTimer.Start()
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
@@ -512,7 +512,7 @@ Partial Public Class PurgerSettings
             Me.Enabled = True  'a disabled form is not closed
             Me.Close()
         End If
-        CurrentTimeReadTimer.Start()
+        If Me.Visible Then CurrentTimeReadTimer.Start()
         Application.DoEvents()
     End Sub
 

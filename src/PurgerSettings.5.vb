@@ -65,8 +65,9 @@ Partial Public Class PurgerSettings
         pbProcessing.Visible = False
         lblProcessing.Visible = False
         Me.Enabled = True
-        ' Polling starts again only after the whole exchange is done.
-        CurrentTimeReadTimer.Start()
+        ' Polling starts again only after the whole exchange is done, and only while the window is
+        ' still open.
+        If Me.Visible Then CurrentTimeReadTimer.Start()
     End Sub
 
     ''' <summary>

@@ -126,15 +126,20 @@ Public Class PurgerSettingsTests
 
     <Fact>
     Public Sub SetDateTimeToPCWritesThePCsDateAndTime()
-        Using Purger As New Unit()
-            Run(Sub()
-                    Dim Settings = OpenSettings()
-                    Settings.btnSetDateTimeCurrent.PerformClick()
-                    Dim Today As DateTime = DateTime.Today
-                    Assert.Equal({"85 " & CInt(Today.DayOfWeek), "86 " & Today.Day, "87 " & Today.Month, "88 " & (Today.Year - 2000)}, Purger.Writes.Skip(2).Select(Function(Line) Line.Substring(6)))
-                    Assert.Equal(Today, Settings.dtpCurrentDate.Value.Date)
-                End Sub)
-        End Using
+        Dim Purger As New Unit()
+        Run(Sub()
+                Dim Settings = OpenSettings()
+                Settings.btnSetDateTimeCurrent.PerformClick()
+                Dim Today As DateTime = DateTime.Today
+                Assert.Equal({"85 " & CInt(Today.DayOfWeek), "86 " & Today.Day, "87 " & Today.Month, "88 " & (Today.Year - 2000)}, Purger.Writes.Skip(2).Select(Function(Line) Line.Substring(6)))
+                Assert.Equal(Today, Settings.dtpCurrentDate.Value.Date)
+                ' With no answer to the first read, the window closes and its clock reads stop.
+                Purger.Dispose()
+                Answer(DialogResult.Cancel, Sub() Settings.btnSetDateTimeCurrent.PerformClick())
+                Assert.False(Settings.Visible)
+                Assert.False(Settings.CurrentTimeReadTimer.Enabled)
+                Assert.True(Forms.MainForm.Enabled)
+            End Sub)
     End Sub
 
     <Fact>
