@@ -198,20 +198,22 @@ Partial Public Class PurgerSettings
         ' The probe reads offset 11, the same variable that Apply writes for the date format.
         MainForm.ReadVariable(55 + 11)
         If MainForm.RS485_Error = 0 Then
-            MainForm.WriteVariable(55 + 28, 2, DateTime.Now.Minute) ' write minute
+            ' The PC's clock is read once, so every field comes from the same moment.
+            Dim PCTime As DateTime = DateTime.Now
+            MainForm.WriteVariable(55 + 28, 2, PCTime.Minute) ' write minute
             pbProcessing.Value = 10
-            MainForm.WriteVariable(55 + 29, 2, DateTime.Now.Hour) ' write hour
+            MainForm.WriteVariable(55 + 29, 2, PCTime.Hour) ' write hour
             pbProcessing.Value = 20
             ' DayOfWeek gives 0 for Sunday, which matches the numbering DetermineDoW checks
             ' against.
-            MainForm.WriteVariable(55 + 30, 1, DateTime.Now.DayOfWeek) ' write dow
+            MainForm.WriteVariable(55 + 30, 1, PCTime.DayOfWeek) ' write dow
             pbProcessing.Value = 30
-            MainForm.WriteVariable(55 + 31, 2, DateTime.Now.Day) ' write dom
+            MainForm.WriteVariable(55 + 31, 2, PCTime.Day) ' write dom
             pbProcessing.Value = 40
-            MainForm.WriteVariable(55 + 32, 2, DateTime.Now.Month) ' write month
+            MainForm.WriteVariable(55 + 32, 2, PCTime.Month) ' write month
             pbProcessing.Value = 50
             ' The device keeps a two digit year, so 2024 is written as 24.
-            MainForm.WriteVariable(55 + 33, 2, DateTime.Now.Year - 2000) ' write year
+            MainForm.WriteVariable(55 + 33, 2, PCTime.Year - 2000) ' write year
             pbProcessing.Value = 60
             GetTimeFromUnit()
             pbProcessing.Value = 90
