@@ -28,6 +28,11 @@ Public Class HistoryForm
     Private Sub btnRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRead.Click
         Me.Enabled = False
         If tblHistoryData.Visible = True Then tblHistoryData.Visible = False
+        ' The labels of the previous read are disposed; each view clears the table and adds its
+        ' heading labels back.
+        For Index As Integer = tblHistoryData.Controls.Count - 1 To 0 Step -1
+            If Not tblHistoryData.Controls(Index).Name.StartsWith("lblHeading") Then tblHistoryData.Controls(Index).Dispose()
+        Next
         ProgressBar1.Value = 0
         MainForm.CommRetry = 0
         ' Set to 1 before the first read so that only a read that actively clears it lets the form
@@ -53,11 +58,8 @@ Public Class HistoryForm
                 lblHeadingB.Text = TXT_VENTS
                 lblHeadingC.Text = TXT_TIME
                 If MainForm.TempScale = 1 Then lblHeadingD.Text = TXT_LOSS + " (kg)" Else lblHeadingD.Text = TXT_LOSS + " (lb)"
-                ' Disposes the labels built by the previous read. The heading labels are added back
+                ' Removes the labels built by the previous read. The heading labels are added back
                 ' so they keep rows 0-2.
-                For Index As Integer = tblHistoryData.Controls.Count - 1 To 0 Step -1
-                    If Not tblHistoryData.Controls(Index).Name.StartsWith("lblHeading") Then tblHistoryData.Controls(Index).Dispose()
-                Next
                 tblHistoryData.Controls.Clear()
                 tblHistoryData.Controls.Add(lblHeading1, 0, 0)
                 tblHistoryData.Controls.Add(lblHeading2, 0, 1)
@@ -229,9 +231,6 @@ Public Class HistoryForm
         lblHeadingB.Text = TXT_VENTS
         lblHeadingC.Text = TXT_TIME
         If MainForm.TempScale = 1 Then lblHeadingD.Text = TXT_LOSS + " (kg)" Else lblHeadingD.Text = TXT_LOSS + " (lb)"
-        For Index As Integer = tblHistoryData.Controls.Count - 1 To 0 Step -1
-            If Not tblHistoryData.Controls(Index).Name.StartsWith("lblHeading") Then tblHistoryData.Controls(Index).Dispose()
-        Next
         tblHistoryData.Controls.Clear()
         tblHistoryData.Controls.Add(lblHeading1, 0, 0)
         tblHistoryData.Controls.Add(lblHeadingA, 0, 1)
@@ -318,9 +317,6 @@ Public Class HistoryForm
         lblHeadingB.Text = TXT_VENTS
         lblHeadingC.Text = TXT_TIME
         If MainForm.TempScale = 1 Then lblHeadingD.Text = TXT_LOSS + " (kg)" Else lblHeadingD.Text = TXT_LOSS + " (lb)"
-        For Index As Integer = tblHistoryData.Controls.Count - 1 To 0 Step -1
-            If Not tblHistoryData.Controls(Index).Name.StartsWith("lblHeading") Then tblHistoryData.Controls(Index).Dispose()
-        Next
         tblHistoryData.Controls.Clear()
         tblHistoryData.Controls.Add(lblHeading1, 0, 0)
         tblHistoryData.Controls.Add(lblHeadingA, 0, 1)
