@@ -32,10 +32,10 @@ Partial Class COMSettingsForm
         Me.lstParity = New System.Windows.Forms.ComboBox()
         Me.lblRefreshRate = New System.Windows.Forms.Label()
         Me.lstRefreshRate = New System.Windows.Forms.ComboBox()
-        Me.Label3 = New System.Windows.Forms.Label()
+        Me.lblSeconds = New System.Windows.Forms.Label()
         Me.btnApply = New System.Windows.Forms.Button()
         Me.btnTest = New System.Windows.Forms.Button()
-        Me.Label4 = New System.Windows.Forms.Label()
+        Me.lblTestResults = New System.Windows.Forms.Label()
         Me.txtTestResults = New System.Windows.Forms.Label()
         Me.SuspendLayout()
         '
@@ -134,14 +134,14 @@ Partial Class COMSettingsForm
         Me.lstRefreshRate.Size = New System.Drawing.Size(37, 21)
         Me.lstRefreshRate.TabIndex = 31
         '
-        'Label3
+        'lblSeconds
         '
-        Me.Label3.AutoSize = True
-        Me.Label3.Location = New System.Drawing.Point(246, 133)
-        Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(49, 13)
-        Me.Label3.TabIndex = 33
-        Me.Label3.Text = "Seconds"
+        Me.lblSeconds.AutoSize = True
+        Me.lblSeconds.Location = New System.Drawing.Point(246, 133)
+        Me.lblSeconds.Name = "lblSeconds"
+        Me.lblSeconds.Size = New System.Drawing.Size(49, 13)
+        Me.lblSeconds.TabIndex = 33
+        Me.lblSeconds.Text = "Seconds"
         '
         'btnApply
         '
@@ -161,14 +161,14 @@ Partial Class COMSettingsForm
         Me.btnTest.Text = "&Test"
         Me.btnTest.UseVisualStyleBackColor = True
         '
-        'Label4
+        'lblTestResults
         '
-        Me.Label4.AutoSize = True
-        Me.Label4.Location = New System.Drawing.Point(226, 164)
-        Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(69, 13)
-        Me.Label4.TabIndex = 37
-        Me.Label4.Text = "Test Results:"
+        Me.lblTestResults.AutoSize = True
+        Me.lblTestResults.Location = New System.Drawing.Point(226, 164)
+        Me.lblTestResults.Name = "lblTestResults"
+        Me.lblTestResults.Size = New System.Drawing.Size(69, 13)
+        Me.lblTestResults.TabIndex = 37
+        Me.lblTestResults.Text = "Test Results:"
         '
         'txtTestResults
         '
@@ -185,10 +185,10 @@ Partial Class COMSettingsForm
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(470, 205)
         Me.Controls.Add(Me.txtTestResults)
-        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.lblTestResults)
         Me.Controls.Add(Me.btnTest)
         Me.Controls.Add(Me.btnApply)
-        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.lblSeconds)
         Me.Controls.Add(Me.lblRefreshRate)
         Me.Controls.Add(Me.lstRefreshRate)
         Me.Controls.Add(Me.lblParity)
@@ -219,9 +219,9 @@ Partial Class COMSettingsForm
     Friend WithEvents lstParity As System.Windows.Forms.ComboBox
     Friend WithEvents lblRefreshRate As System.Windows.Forms.Label
     Friend WithEvents lstRefreshRate As System.Windows.Forms.ComboBox
-    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents lblSeconds As System.Windows.Forms.Label
     Friend WithEvents btnApply As System.Windows.Forms.Button
     Friend WithEvents btnTest As System.Windows.Forms.Button
-    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents lblTestResults As System.Windows.Forms.Label
     Friend WithEvents txtTestResults As System.Windows.Forms.Label
 End Class
