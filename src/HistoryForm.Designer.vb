@@ -43,12 +43,12 @@ Partial Class HistoryForm
         Me.tblHistoryData = New System.Windows.Forms.TableLayoutPanel()
         Me.lblHeading2 = New System.Windows.Forms.Label()
         Me.lblHeading1 = New System.Windows.Forms.Label()
-        Me.rbWeelyTotals = New System.Windows.Forms.RadioButton()
+        Me.rbWeeklyTotals = New System.Windows.Forms.RadioButton()
         Me.lblHeadingA = New System.Windows.Forms.Label()
         Me.lblHeadingB = New System.Windows.Forms.Label()
         Me.lblHeadingC = New System.Windows.Forms.Label()
         Me.lblHeadingD = New System.Windows.Forms.Label()
-        Me.ProgressBar1 = New System.Windows.Forms.ProgressBar()
+        Me.pbProcessing = New System.Windows.Forms.ProgressBar()
         Me.grpHistoryPeriod.SuspendLayout()
         CType(Me.nudPointSelect, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.tblHistoryData.SuspendLayout()
@@ -199,7 +199,7 @@ Partial Class HistoryForm
         '
         'grpHistoryPeriod
         '
-        Me.grpHistoryPeriod.Controls.Add(Me.rbWeelyTotals)
+        Me.grpHistoryPeriod.Controls.Add(Me.rbWeeklyTotals)
         Me.grpHistoryPeriod.Controls.Add(Me.lblPoint)
         Me.grpHistoryPeriod.Controls.Add(Me.nudPointSelect)
         Me.grpHistoryPeriod.Controls.Add(Me.rbTwelveWeeksAgo)
@@ -313,16 +313,16 @@ Partial Class HistoryForm
         Me.lblHeading1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.lblHeading1.Visible = False
         '
-        'rbWeelyTotals
+        'rbWeeklyTotals
         '
-        Me.rbWeelyTotals.AutoSize = True
-        Me.rbWeelyTotals.Location = New System.Drawing.Point(19, 364)
-        Me.rbWeelyTotals.Name = "rbWeelyTotals"
-        Me.rbWeelyTotals.Size = New System.Drawing.Size(93, 17)
-        Me.rbWeelyTotals.TabIndex = 21
-        Me.rbWeelyTotals.TabStop = True
-        Me.rbWeelyTotals.Text = "Weekly Totals"
-        Me.rbWeelyTotals.UseVisualStyleBackColor = True
+        Me.rbWeeklyTotals.AutoSize = True
+        Me.rbWeeklyTotals.Location = New System.Drawing.Point(19, 364)
+        Me.rbWeeklyTotals.Name = "rbWeeklyTotals"
+        Me.rbWeeklyTotals.Size = New System.Drawing.Size(93, 17)
+        Me.rbWeeklyTotals.TabIndex = 21
+        Me.rbWeeklyTotals.TabStop = True
+        Me.rbWeeklyTotals.Text = "Weekly Totals"
+        Me.rbWeeklyTotals.UseVisualStyleBackColor = True
         '
         'lblHeadingA
         '
@@ -380,12 +380,12 @@ Partial Class HistoryForm
         Me.lblHeadingD.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.lblHeadingD.Visible = False
         '
-        'ProgressBar1
+        'pbProcessing
         '
-        Me.ProgressBar1.Location = New System.Drawing.Point(12, 458)
-        Me.ProgressBar1.Name = "ProgressBar1"
-        Me.ProgressBar1.Size = New System.Drawing.Size(200, 23)
-        Me.ProgressBar1.TabIndex = 20
+        Me.pbProcessing.Location = New System.Drawing.Point(12, 458)
+        Me.pbProcessing.Name = "pbProcessing"
+        Me.pbProcessing.Size = New System.Drawing.Size(200, 23)
+        Me.pbProcessing.TabIndex = 20
         '
         'HistoryForm
         '
@@ -394,7 +394,7 @@ Partial Class HistoryForm
         Me.AutoSize = True
         Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.ClientSize = New System.Drawing.Size(584, 522)
-        Me.Controls.Add(Me.ProgressBar1)
+        Me.Controls.Add(Me.pbProcessing)
         Me.Controls.Add(Me.tblHistoryData)
         Me.Controls.Add(Me.grpHistoryPeriod)
         Me.Controls.Add(Me.btnRead)
@@ -437,10 +437,10 @@ Partial Class HistoryForm
     Friend WithEvents tblHistoryData As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents lblHeading2 As System.Windows.Forms.Label
     Friend WithEvents lblHeading1 As System.Windows.Forms.Label
-    Friend WithEvents rbWeelyTotals As System.Windows.Forms.RadioButton
+    Friend WithEvents rbWeeklyTotals As System.Windows.Forms.RadioButton
     Friend WithEvents lblHeadingD As System.Windows.Forms.Label
     Friend WithEvents lblHeadingC As System.Windows.Forms.Label
     Friend WithEvents lblHeadingB As System.Windows.Forms.Label
     Friend WithEvents lblHeadingA As System.Windows.Forms.Label
-    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+    Friend WithEvents pbProcessing As System.Windows.Forms.ProgressBar
 End Class

@@ -33,7 +33,7 @@ Public Class HistoryForm
         For Index As Integer = tblHistoryData.Controls.Count - 1 To 0 Step -1
             If Not tblHistoryData.Controls(Index).Name.StartsWith("lblHeading") Then tblHistoryData.Controls(Index).Dispose()
         Next
-        ProgressBar1.Value = 0
+        pbProcessing.Value = 0
         MainForm.CommRetry = 0
         ' Set to 1 before the first read so that only a read that actively clears it lets the form
         ' continue.
@@ -75,7 +75,7 @@ Public Class HistoryForm
                 lblHeadingD.Visible = True
                 tblHistoryData.Visible = True
                 ' Eight rows: Sunday to Saturday (Q 0-6) and the total (Q 7).
-                ProgressBar1.Maximum = 8
+                pbProcessing.Maximum = 8
                 For Q As Integer = 0 To 7
                     If Q < 7 Then
                         ReadHistory(0, nudPointSelect.Value, Q)
@@ -115,8 +115,8 @@ Public Class HistoryForm
                         PerPointCost = ((HistoryHours * 3) / 2) + (((HistoryMins / 60) * 3) / 2)
                     End If
                     For W As Integer = 0 To 3
-                        Dim Label1 As New Label
-                        With Label1
+                        Dim Cell As New Label
+                        With Cell
                             ' Column then row index. Names only need to be unique within one table
                             ' build.
                             .Name = "lbl" + CStr(W) + CStr(Q)
@@ -152,9 +152,9 @@ Public Class HistoryForm
                         End With
                         ' Data rows start at 3 because rows 0-2 hold the two title lines and the
                         ' column headings.
-                        tblHistoryData.Controls.Add(Label1, W, Q + 3)
+                        tblHistoryData.Controls.Add(Cell, W, Q + 3)
                     Next
-                    ProgressBar1.Value += 1
+                    pbProcessing.Value += 1
                 Next
             ElseIf rbOneWeekAgo.Checked = True Then
                 ReadWeeksPastHistory(1)
@@ -180,7 +180,7 @@ Public Class HistoryForm
                 ReadWeeksPastHistory(11)
             ElseIf rbTwelveWeeksAgo.Checked = True Then
                 ReadWeeksPastHistory(12)
-            ElseIf rbWeelyTotals.Checked = True Then
+            ElseIf rbWeeklyTotals.Checked = True Then
                 ReadHistoryTotals()
             End If
             ' Shown again once filled: under Mono the table grows to its rows only when shown. A
@@ -245,7 +245,7 @@ Public Class HistoryForm
         lblHeadingD.Visible = True
         tblHistoryData.Visible = True
         ' NumPoints point rows plus the total row.
-        ProgressBar1.Maximum = NumPoints + 1
+        pbProcessing.Maximum = NumPoints + 1
         Dim TempHistoryMins As Integer = 0
         Dim TempHistorySecs As Integer = 0
         Dim TempHistoryHours As Integer = 0
@@ -281,8 +281,8 @@ Public Class HistoryForm
                 PerPointCost = ((HistoryHours * 3) / 2) + (((HistoryMins / 60) * 3) / 2)
             End If
             For W As Integer = 0 To 3
-                Dim Label1 As New Label
-                With Label1
+                Dim Cell As New Label
+                With Cell
                     .Name = "lbl" + CStr(W) + CStr(Q)
                     .TextAlign = ContentAlignment.MiddleCenter
                     .Dock = DockStyle.Fill
@@ -299,9 +299,9 @@ Public Class HistoryForm
                     End If
                 End With
                 ' Data rows start at 2 here because this view has one title line.
-                tblHistoryData.Controls.Add(Label1, W, Q + 1)
+                tblHistoryData.Controls.Add(Cell, W, Q + 1)
             Next
-            ProgressBar1.Value += 1
+            pbProcessing.Value += 1
         Next
     End Sub
 
@@ -332,7 +332,7 @@ Public Class HistoryForm
         ' Matches the read count: 7 reads per point for the current week plus 1 per point for each
         ' of the 12 past weeks, 19 per point. With 8 points that is 152 reads, at least 87
         ' seconds.
-        ProgressBar1.Maximum = 19 * NumPoints
+        pbProcessing.Maximum = 19 * NumPoints
         Dim TempHistoryMins As Integer
         Dim TempHistorySecs As Integer
         Dim TempHistoryHours As Integer
@@ -363,7 +363,7 @@ Public Class HistoryForm
                             TempHistoryMins = TempHistoryMins + HistoryMins
                         End If
                         TempHistoryHours = TempHistoryHours + HistoryHours
-                        ProgressBar1.Value += 1
+                        pbProcessing.Value += 1
                     Next
                 Next
             Else
@@ -383,7 +383,7 @@ Public Class HistoryForm
                         TempHistoryMins = TempHistoryMins + HistoryMins
                     End If
                     TempHistoryHours = TempHistoryHours + HistoryHours
-                    ProgressBar1.Value += 1
+                    pbProcessing.Value += 1
                 Next
             End If
             ' Loss uses the Integer running totals directly, so weekly hours are not held to a
@@ -394,8 +394,8 @@ Public Class HistoryForm
                 PerPointCost = ((TempHistoryHours * 3) / 2) + (((TempHistoryMins / 60) * 3) / 2)
             End If
             For W As Integer = 0 To 3
-                Dim Label1 As New Label
-                With Label1
+                Dim Cell As New Label
+                With Cell
                     .Name = "lbl" + CStr(W) + CStr(Q)
                     .TextAlign = ContentAlignment.MiddleCenter
                     .Dock = DockStyle.Fill
@@ -438,7 +438,7 @@ Public Class HistoryForm
                     End If
                 End With
                 ' Rows start at 2, below the title and column headings.
-                tblHistoryData.Controls.Add(Label1, W, Q + 2)
+                tblHistoryData.Controls.Add(Cell, W, Q + 2)
             Next
         Next
     End Sub
@@ -503,7 +503,7 @@ Public Class HistoryForm
             rbTenWeeksAgo.Text = "Ten Weeks Ago"
             rbElevenWeeksAgo.Text = "Eleven Weeks Ago"
             rbTwelveWeeksAgo.Text = "Twelve Weeks Ago"
-            rbWeelyTotals.Text = "Weekly Totals"
+            rbWeeklyTotals.Text = "Weekly Totals"
         ElseIf MainForm.Language = 2 Then
             ' French
             Me.Text = "Historique"
@@ -558,7 +558,7 @@ Public Class HistoryForm
             rbTenWeeksAgo.Text = "Dix Semaines Du Passe"
             rbElevenWeeksAgo.Text = "Onze Semaines Du Passe"
             rbTwelveWeeksAgo.Text = "Douze Semaines Du Passe"
-            rbWeelyTotals.Text = "Totaux Hebdomadaires"
+            rbWeeklyTotals.Text = "Totaux Hebdomadaires"
         ElseIf MainForm.Language = 3 Then
             'Spanish
             Me.Text = "Historial"
@@ -613,7 +613,7 @@ Public Class HistoryForm
             rbTenWeeksAgo.Text = "Diez Semanas Anteriores"
             rbElevenWeeksAgo.Text = "Once Semanas Anteriores"
             rbTwelveWeeksAgo.Text = "Doce Semanas Anteriores"
-            rbWeelyTotals.Text = "Total Semanal"
+            rbWeeklyTotals.Text = "Total Semanal"
         ElseIf MainForm.Language = 4 Then
             Me.Text = "Historico"
             TXT_CURRENTWEEK = "HISTORICO DA SEMANA ATUAL"
@@ -667,7 +667,7 @@ Public Class HistoryForm
             rbTenWeeksAgo.Text = "Dez Semanas Anteriores"
             rbElevenWeeksAgo.Text = "Onze Semanas Anteriores"
             rbTwelveWeeksAgo.Text = "Doze Semanas Anteriores"
-            rbWeelyTotals.Text = "Total Das Semanas"
+            rbWeeklyTotals.Text = "Total Das Semanas"
         ElseIf MainForm.Language = 5 Then
             Me.Text = "Historie"
             TXT_CURRENTWEEK = "HISTORIE FÜR DIESE WOCHE"
@@ -721,7 +721,7 @@ Public Class HistoryForm
             rbTenWeeksAgo.Text = "Zehn Wochen Zurück"
             rbElevenWeeksAgo.Text = "Elf Wochen Zurück"
             rbTwelveWeeksAgo.Text = "Zwölf Wochen Zurück"
-            rbWeelyTotals.Text = "Wöchentlich Insgesamt"
+            rbWeeklyTotals.Text = "Wöchentlich Insgesamt"
         ElseIf MainForm.Language = 6 Then
 
             Me.Text = "历史记录"
@@ -776,7 +776,7 @@ Public Class HistoryForm
             rbTenWeeksAgo.Text = "十个星期前"
             rbElevenWeeksAgo.Text = "十一个星期前"
             rbTwelveWeeksAgo.Text = "十二个星期前"
-            rbWeelyTotals.Text = "各星期总计"
+            rbWeeklyTotals.Text = "各星期总计"
         End If
         ' Minimum is set to 1 so point 0 cannot be requested. The point is sent as two digits, so
         ' the count from variable 67 must not exceed 99.
@@ -993,7 +993,7 @@ Public Class HistoryForm
     Private Sub txtHistory_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub
-    Private Sub Table1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles tblHistoryData.Paint
+    Private Sub tblHistoryData_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles tblHistoryData.Paint
 
     End Sub
 End Class

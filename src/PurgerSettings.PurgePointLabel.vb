@@ -6,7 +6,7 @@ Partial Class PurgerSettings
     ''' only while lblPurgePt1Time stays declared WithEvents, so renaming or retyping that field
     ''' breaks this line.
     ''' </summary>
-    Private Sub Label1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblPurgePt1Time.Click
+    Private Sub lblPurgePt1Time_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblPurgePt1Time.Click
 
     End Sub
 End Class

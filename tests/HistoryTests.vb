@@ -72,7 +72,7 @@ Public Class HistoryTests
         Using New Unit("V 67 2")
             Run(Sub()
                     OpenHistory()
-                    Dim Rows() As String = ReadView(Forms.HistoryForm.rbWeelyTotals, 2)
+                    Dim Rows() As String = ReadView(Forms.HistoryForm.rbWeeklyTotals, 2)
                     Assert.Equal(13, Rows.Length)
                     Assert.Equal({"Current Week|015|03:22:00|02.29", "One Week Ago|032|08:16:15|05.62", "Two Weeks Ago|009|03:15:00|02.21"}, Rows.Take(3))
                     Assert.Equal("Twelve Weeks Ago|000|00:00:00|00.00", Rows.Last())
