@@ -46,7 +46,7 @@ Partial Class MainForm
         Me.btnConnect = New System.Windows.Forms.Button()
         Me.btnPurgerSettings = New System.Windows.Forms.Button()
         Me.btnHistory = New System.Windows.Forms.Button()
-        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.DisplayReadTimer = New System.Windows.Forms.Timer(Me.components)
         Me.mySerialPort = New System.IO.Ports.SerialPort(Me.components)
         Me.grpPUDisplay.SuspendLayout()
         Me.grpSystemDisplay.SuspendLayout()
@@ -293,9 +293,9 @@ Partial Class MainForm
         Me.btnHistory.Text = "&History"
         Me.btnHistory.UseVisualStyleBackColor = True
         '
-        'Timer1
+        'DisplayReadTimer
         '
-        Me.Timer1.Interval = 5000
+        Me.DisplayReadTimer.Interval = 5000
         '
         'MainForm
         '
@@ -340,6 +340,6 @@ Partial Class MainForm
     Friend WithEvents btnConnect As System.Windows.Forms.Button
     Friend WithEvents btnPurgerSettings As System.Windows.Forms.Button
     Friend WithEvents btnHistory As System.Windows.Forms.Button
-    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents DisplayReadTimer As System.Windows.Forms.Timer
     Friend WithEvents mySerialPort As System.IO.Ports.SerialPort
 End Class

@@ -21,7 +21,8 @@ Public Class MainForm
     Public RS485_Length As Integer
     Public CommRetry As Integer
     ''' <summary>
-    ''' True while no display poll is under way, so a Timer1 tick never starts a second one.
+    ''' True while no display poll is under way, so a DisplayReadTimer tick never starts a second
+    ''' one.
     ''' </summary>
     Public TimerComplete As Boolean = True
 
@@ -111,16 +112,16 @@ Public Class MainForm
         btnConnect.Enabled = False
 
         TimerComplete = True
-        Timer1.Interval = RefreshRate * 1000
-        Timer1.Enabled = True
-        Timer1.Start()
+        DisplayReadTimer.Interval = RefreshRate * 1000
+        DisplayReadTimer.Enabled = True
+        DisplayReadTimer.Start()
     End Sub
 
     ''' <summary>
     ''' Reads both displays of the unit line by line. No poll runs while another is under way, nor
     ''' while a window opened from here keeps the main window disabled.
     ''' </summary>
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+    Private Sub DisplayReadTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DisplayReadTimer.Tick
         If TimerComplete = True And Me.Enabled = True Then
             TimerComplete = False
             For Display As Integer = 1 To 2

@@ -396,7 +396,7 @@ Partial Public Class PurgerSettings
                 ' 2.
                 MainForm.WriteVariable(55 + 17, 3, Convert.ToInt32(nudBacklightPct.Value))
             End If
-            If ContrastPCt <> nudContrastPct.Value Then
+            If ContrastPct <> nudContrastPct.Value Then
                 MainForm.WriteVariable(55 + 18, 3, Convert.ToInt32(nudContrastPct.Value))
             End If
             If TempOffset <> nudTempOffset.Value Then
@@ -405,7 +405,7 @@ Partial Public Class PurgerSettings
             If PressMax <> nudPressureMax.Value Then
                 MainForm.WriteVariable(55 + 20, 3, Convert.ToInt32(nudPressureMax.Value))
             End If
-            If PRessMin <> nudPressureMin.Value Then
+            If PressMin <> nudPressureMin.Value Then
                 MainForm.WriteVariable(55 + 21, 3, Convert.ToInt32(nudPressureMin.Value))
             End If
             If NumPurgePoints <> nudPurgePoints.Value Then

@@ -134,7 +134,7 @@ Partial Public Class PurgerSettings
 
             End If
             ' The flag is set again even when the values fail the check, so polling goes on.
-            Timer2Complete = True
+            CurrentTimeReadComplete = True
         Else
             ' On a failed probe the flag stays False, so the timer never reads again before the
             ' window closes.
@@ -144,13 +144,13 @@ Partial Public Class PurgerSettings
     End Sub
 
     ''' <summary>
-    ''' Timer2Complete keeps a new clock read from starting until the last one has reached its end,
-    ''' and no read starts while the form is disabled for another exchange.
+    ''' CurrentTimeReadComplete keeps a new clock read from starting until the last one has reached
+    ''' its end, and no read starts while the form is disabled for another exchange.
     ''' </summary>
     Private Sub CurrentTimeReadTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CurrentTimeReadTimer.Tick
-        If Timer2Complete = True And Me.Enabled = True Then
+        If CurrentTimeReadComplete = True And Me.Enabled = True Then
             ' The flag is cleared before the read so that a tick during the read skips.
-            Timer2Complete = False
+            CurrentTimeReadComplete = False
             GetTimeFromUnit()
         End If
     End Sub

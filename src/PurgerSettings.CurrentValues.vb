@@ -2,7 +2,7 @@ Partial Public Class PurgerSettings
     Inherits System.Windows.Forms.Form
 
     Private Sub PurgerSettings_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        Timer2Complete = True
+        CurrentTimeReadComplete = True
         MainForm.TimerComplete = True
 
         'start background read of the value on the puge unit. 
@@ -19,7 +19,7 @@ Partial Public Class PurgerSettings
         Me.Hide()
         MainForm.Enabled = True
         MainForm.Show()
-        ' The please-connect text and the restart of Timer1 apply only when btnConnect is
+        ' The please-connect text and the restart of DisplayReadTimer apply only when btnConnect is
         ' disabled.
         If MainForm.btnConnect.Enabled = False Then
 
@@ -47,14 +47,14 @@ Partial Public Class PurgerSettings
             MainForm.PaintMain()
 
             'set up the timer
-            MainForm.Timer1.Enabled = True  'turn timer on
-            MainForm.Timer1.Start()         'start timer
+            MainForm.DisplayReadTimer.Enabled = True  'turn timer on
+            MainForm.DisplayReadTimer.Start()         'start timer
         End If
     End Sub
 
 
     Public Sub GetCurrentValues()
-        Dim literX As Byte
+        Dim PointIndex As Byte
 
         'Show and clear the processing bar
         pbProcessing.Value = 0
@@ -137,8 +137,8 @@ Partial Public Class PurgerSettings
             nudBacklightPct.Value = BacklightPct
             pbProcessing.Value = 18
 
-            ContrastPCt = CByte(MainForm.ReadVariable(73))
-            nudContrastPct.Value = ContrastPCt
+            ContrastPct = CByte(MainForm.ReadVariable(73))
+            nudContrastPct.Value = ContrastPct
             pbProcessing.Value = 21
 
             ' CSByte lets the offset be negative, from -128 to 127. It throws OverflowException
@@ -152,8 +152,8 @@ Partial Public Class PurgerSettings
             nudPressureMax.Value = PressMax
             pbProcessing.Value = 27
 
-            PRessMin = MainForm.ReadVariable(76)
-            nudPressureMin.Value = PRessMin
+            PressMin = MainForm.ReadVariable(76)
+            nudPressureMin.Value = PressMin
             pbProcessing.Value = 30
 
             NumPurgePoints = CByte(MainForm.ReadVariable(67))
@@ -164,8 +164,8 @@ Partial Public Class PurgerSettings
 
             ' The 20 purge point times come from variables 102 to 121. Each step adds 3 to the
             ' progress bar, taking it from 33 to 93 before the fixed 96 and 99 below.
-            For literX = 0 To 19
-                PurgeTime(literX) = CByte(MainForm.ReadVariable(102 + literX))
+            For PointIndex = 0 To 19
+                PurgeTime(PointIndex) = CByte(MainForm.ReadVariable(102 + PointIndex))
                 pbProcessing.Value = pbProcessing.Value + 3
             Next
             ' FindString returns the first item that starts with the text, or -1 if none does.

@@ -26,7 +26,7 @@ Partial Public Class PurgerSettings
     Public Baud As Byte
     Public Parity As Byte
     Public BacklightPct As Byte
-    Public ContrastPCt As Byte
+    Public ContrastPct As Byte
     ''' <summary>
     ''' This is signed (-128 to 127) so the offset can be negative. It is the only signed byte among
     ''' the settings.
@@ -36,7 +36,7 @@ Partial Public Class PurgerSettings
     ''' These two are Integer rather than Byte, so the pressure range limits are not capped at 255.
     ''' </summary>
     Public PressMax As Integer
-    Public PRessMin As Integer
+    Public PressMin As Integer
     ''' <summary>
     ''' One place for each of the form's twenty purge point combo boxes, and each duration must
     ''' still fit in a byte (0 to 255).
@@ -170,6 +170,6 @@ Partial Public Class PurgerSettings
     ''' <summary>
     ''' Dim at class level makes this a Private field, and it starts as False.
     ''' </summary>
-    Dim Timer2Complete As Boolean
+    Dim CurrentTimeReadComplete As Boolean
 
 End Class

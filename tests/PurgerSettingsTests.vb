@@ -151,7 +151,7 @@ Public Class PurgerSettingsTests
                     Assert.False(Settings.Visible)
                     Assert.True(Forms.MainForm.Enabled)
                     Assert.Equal("Please Connect", Forms.MainForm.PUDisplayLine1.Text)
-                    Assert.True(Forms.MainForm.Timer1.Enabled)
+                    Assert.True(Forms.MainForm.DisplayReadTimer.Enabled)
                 End Sub)
         End Using
     End Sub

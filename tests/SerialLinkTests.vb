@@ -88,13 +88,13 @@ Public Class SerialLinkTests
                 Assert.True(Port.IsOpen)
                 Assert.Equal({"/dev/ttyUSB0", "19200", "Even", "8", "One", "None"}, {Port.PortName, CStr(Port.BaudRate), Port.Parity.ToString(), CStr(Port.DataBits), Port.StopBits.ToString(), Port.Handshake.ToString()})
                 Assert.False(Main.btnConnect.Enabled)
-                Assert.True(Main.Timer1.Enabled)
-                Assert.Equal(10000, Main.Timer1.Interval)
+                Assert.True(Main.DisplayReadTimer.Enabled)
+                Assert.Equal(10000, Main.DisplayReadTimer.Interval)
                 ' A saved port that is not there now does not open: Connect stays, and no poll starts.
                 Main = StartProgram("PurgeCOM", "/dev/ttyUSB9")
                 Main.btnConnect.PerformClick()
                 Assert.True(Main.btnConnect.Enabled)
-                Assert.False(Main.Timer1.Enabled)
+                Assert.False(Main.DisplayReadTimer.Enabled)
             End Sub)
     End Sub
 
