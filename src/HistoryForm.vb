@@ -815,7 +815,6 @@ Public Class HistoryForm
         ' which ends the loop with RS485_Error still 1.
         While MainForm.RS485_Error <> 0 And MainForm.CommRetry <= 100
             If MainForm.mySerialPort.IsOpen Then
-                Dim W As Byte
                 Dim X As Byte()
                 Dim Checksum As Byte = 0
                 Dim Weighting As Byte = 0
@@ -823,7 +822,7 @@ Public Class HistoryForm
                 ' GetRS485Data weights its checksum from the first buffered byte, so the reply has
                 ' to start the buffer.
                 While MainForm.mySerialPort.BytesToRead > 0
-                    W = MainForm.mySerialPort.ReadByte
+                    MainForm.mySerialPort.ReadByte()
                 End While
                 ReDim X(0)
                 X(0) = 1
@@ -896,7 +895,7 @@ Public Class HistoryForm
     ''' when that whole frame checks out.
     ''' </summary>
     Private Sub GetRS485Data()
-        Dim W As Integer, RX1_RXDone As Byte, Checksum As Byte = 0, RX1_Checksum As Byte = 0, Checksum_Weighting As Integer = 0, Weighting As Integer = 0
+        Dim W As Integer, RX1_RXDone As Byte, RX1_Checksum As Byte = 0, Checksum_Weighting As Integer = 0, Weighting As Integer = 0
         Thread.Sleep(500)
         ' DoEvents lets the form repaint during the wait. btnRead_Click disables the form first,
         ' so clicks processed here cannot start a second read.

@@ -35,7 +35,6 @@ Partial Public Class PurgerSettings
             pbProcessing.Value = 10
             MainForm.WriteVariable(84, 2, dtpSetTime.Value.Hour)
             pbProcessing.Value = 20
-            Dim dayOfWeek As Byte = Weekday(dtpSetDate.Value) - 1
             ' Weekday counts Sunday as 1 by default, so the unit gets 0 for Sunday through 6 for
             ' Saturday.
             MainForm.WriteVariable(85, 1, Weekday(dtpSetDate.Value) - 1)
