@@ -392,8 +392,6 @@ Partial Public Class PurgerSettings
                 End If
             End If
             If BacklightPct <> nudBacklightPct.Value Then
-                ' Convert.ToInt32 rounds a Decimal tie to the nearest even integer, so 2.5 becomes
-                ' 2.
                 MainForm.WriteVariable(55 + 17, 3, Convert.ToInt32(nudBacklightPct.Value))
             End If
             If ContrastPct <> nudContrastPct.Value Then

@@ -249,7 +249,6 @@ Partial Public Class PurgerSettings
             rbManualMode.Text = "Manual Mode"
             rbTimeBasedMode.Text = "Time Based Mode"
             grpTimeBasedTimes.Text = "Time Based Mode:"
-            ' The ampersand marks the next letter as the Alt access key and is not shown.
             btnApply.Text = "&Apply"
             btnReload.Text = "&Reload"
             btnClose.Text = "&Close"

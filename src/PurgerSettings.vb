@@ -51,10 +51,6 @@ Partial Public Class PurgerSettings
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    ''' <summary>
-    ''' WithEvents lets Handles clauses attach handlers to these fields. Assigning a new control to
-    ''' a field moves those handlers to the new instance.
-    ''' </summary>
     Friend WithEvents rbAMPM As System.Windows.Forms.RadioButton
     Friend WithEvents rbMilitary As System.Windows.Forms.RadioButton
     Friend WithEvents grpTimeFormat As System.Windows.Forms.GroupBox
@@ -105,10 +101,6 @@ Partial Public Class PurgerSettings
     Friend WithEvents lblPurgePt10Time As System.Windows.Forms.Label
     Friend WithEvents cmbPurgePt9Time As System.Windows.Forms.ComboBox
     Friend WithEvents lblPurgePt9Time As System.Windows.Forms.Label
-    ''' <summary>
-    ''' Points 20 down to 11 are declared in reverse after point 10. Declaration order has no
-    ''' effect, so match each slot by the number in its name.
-    ''' </summary>
     Friend WithEvents cmbPurgePt20Time As System.Windows.Forms.ComboBox
     Friend WithEvents lblPurgePt20Time As System.Windows.Forms.Label
     Friend WithEvents cmbPurgePt19Time As System.Windows.Forms.ComboBox
@@ -158,18 +150,11 @@ Partial Public Class PurgerSettings
     Friend WithEvents lblDoW As System.Windows.Forms.Label
     Friend WithEvents lblSetDateTime As System.Windows.Forms.Label
     Friend WithEvents lblControllerTime As System.Windows.Forms.Label
-    ''' <summary>
-    ''' A Windows Forms Timer raises Tick on the UI thread. A long read inside Tick therefore stalls
-    ''' the window until it returns.
-    ''' </summary>
     Friend WithEvents CurrentTimeReadTimer As System.Windows.Forms.Timer
     Friend WithEvents pbProcessing As System.Windows.Forms.ProgressBar
     Friend WithEvents lblProcessing As System.Windows.Forms.Label
     Friend WithEvents rbChinese As System.Windows.Forms.RadioButton
 
-    ''' <summary>
-    ''' Dim at class level makes this a Private field, and it starts as False.
-    ''' </summary>
     Dim CurrentTimeReadComplete As Boolean
 
 End Class
