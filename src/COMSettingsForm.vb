@@ -219,7 +219,7 @@ Public Class COMSettingsForm
             ' Preset to an error so the test passes only if ReadVariable(66) clears RS485_Error to
             ' 0.
             MainForm.RS485_Error = 1             'Set an error
-            MainForm.ReadVariable(66)            'Test by reading the unit's ID
+            MainForm.ReadVariable(66)            'Test by reading the date format
             If MainForm.RS485_Error = 0 Then
                 txtTestResults.Text = MainForm.TXT_UNITFOUND
             Else

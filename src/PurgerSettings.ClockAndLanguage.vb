@@ -25,7 +25,7 @@ Partial Public Class PurgerSettings
         ' back to 0.
         MainForm.RS485_Error = 1
         ' This read is used as a probe that the unit answers before anything is written.
-        MainForm.ReadVariable(66) 'Number of purge points
+        MainForm.ReadVariable(66) 'Date format
 
         ' If the probe failed, nothing is written and the window closes.
         If MainForm.RS485_Error = 0 Then
@@ -109,7 +109,7 @@ Partial Public Class PurgerSettings
         ' This uses the same probe as the write path: the flag is preset to 1 and only a
         ' successful read of variable 66 clears it.
         MainForm.RS485_Error = 1
-        MainForm.ReadVariable(66) 'Number of purge points
+        MainForm.ReadVariable(66) 'Date format
 
         If MainForm.RS485_Error = 0 Then
             ' Each value is read separately, so a minute rollover between reads can give a mixed
