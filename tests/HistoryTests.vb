@@ -1,5 +1,5 @@
 ''' <summary>
-''' H1 to H4: the history views, from records given to the stand-in unit (stubs/unit.dat and the
+''' The history views, from records given to the stand-in unit (stubs/unit.dat and the
 ''' lines each test adds).
 ''' </summary>
 Public Class HistoryTests

@@ -1,5 +1,5 @@
 ''' <summary>
-''' M1 start, M4 language and the windows opened from the main window.
+''' Start, language and the windows opened from the main window.
 ''' </summary>
 Public Class MainWindowTests
     Private Shared Function DisplayLines(ByVal Main As RS485_V300_Purger_Interface.MainForm) As String()

@@ -1,5 +1,5 @@
 ''' <summary>
-''' P1 to P8: Purger Settings against the stand-in unit (stubs/unit.dat and the lines each test adds).
+''' Purger Settings against the stand-in unit (stubs/unit.dat and the lines each test adds).
 ''' </summary>
 Public Class PurgerSettingsTests
     Private Shared Function OpenSettings(ParamArray Saved() As Object) As RS485_V300_Purger_Interface.PurgerSettings

@@ -1,5 +1,5 @@
 ''' <summary>
-''' C1 to C3 of COM Port Settings, M2 Connect, M3 the live display, and the link's frames.
+''' COM Port Settings' Find, Test and Apply, Connect, the live display, and the link's frames.
 ''' </summary>
 Public Class SerialLinkTests
     <Fact>

@@ -2,7 +2,7 @@
 ' a pseudo-terminal pair made by socat, while the program opens the other end (/dev/ttyUSB0).
 '   mono PurgerUnit.exe PORT DATAFILE
 ' It holds the unit's variables and history records, loaded from the plain data file:
-'   V number value                                   a variable (see the variable map in jobs.md)
+'   V number value                                   a variable, by the program's numbers
 '   H week point day vents hours minutes seconds     a history record, week 0 the current week
 ' A request is 1, 126, a request code, ASCII characters, 13 and a checksum: every byte through the
 ' 13 times its 1-based position, And 255, raised by 13 when under 13. The request codes:
